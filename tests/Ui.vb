@@ -5,9 +5,11 @@
 Friend Class Ui
     Private ReadOnly steps As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly timer As New Timer With {.Interval = 50}
+    Private ReadOnly seen As New HashSet(Of Form)
     Private failure As Exception
     Private waiting As Boolean
-    Private deadline As DateTime
+    Private lastTick As DateTime
+    Private idle As TimeSpan
 
     ''' <summary>Each message box answered, as "caption: text".</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -34,13 +36,17 @@ Friend Class Ui
 
     ''' <summary>Runs start, which opens the first form, and the steps; fails when a step is not reached.</summary>
     Public Sub Run(ByVal start As Action)
-        deadline = Now.AddSeconds(90)
+        lastTick = Now
         AddHandler timer.Tick, AddressOf Tick
         timer.Start()
         Try
             start()
         Finally
             timer.Stop()
+            ' Mono's finalizer of an undisposed dialog crashes the process, so each form seen is disposed here.
+            For Each f As Form In seen
+                f.Dispose()
+            Next
         End Try
         If failure IsNot Nothing Then Throw New Exception("UI step failed", failure)
         Assert.True(steps.Count = 0, "steps left, the next on " & If(steps.Count > 0, steps.Peek().Key, ""))
@@ -48,12 +54,18 @@ Friend Class Ui
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
+        ' Only the time the forms sat idle counts towards the 30 seconds a step may wait.
+        Dim gap As TimeSpan = Now - lastTick
+        lastTick = Now
+        If gap.TotalSeconds < 1 Then idle += gap
         If failure IsNot Nothing Or waiting Or top Is Nothing Then Return
-        If Now > deadline Then
+        seen.UnionWith(Application.OpenForms.Cast(Of Form))
+        If idle.TotalSeconds > 30 Then
             Fail(New TimeoutException("no form """ & If(steps.Count > 0, steps.Peek().Key, "") & """; on top: " & top.Text))
         ElseIf steps.Count > 0 AndAlso top.Text = steps.Peek().Key Then
             Dim act As Action(Of Form) = steps.Dequeue().Value
             waiting = True
+            idle = TimeSpan.Zero
             top.BeginInvoke(New Action(Sub()
                                            waiting = False
                                            Try
