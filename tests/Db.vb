@@ -8,8 +8,9 @@ Friend Module Db
     Public Function Fresh(Optional ByVal defaultMinute As Integer = 60) As MySqlConnection
         Dim conn As New MySqlConnection(Environment.GetEnvironmentVariable("HOTSPOT_TEST_DB"))
         conn.Open()
-        Exec(conn, "DROP TABLE IF EXISTS WirelessUserNamePassword")
-        Exec(conn, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WirelessUserNamePassword.sql")))
+        Dim dbUtil As New CDBUtil
+        dbUtil.sqlExecute("DROP TABLE IF EXISTS WirelessUserNamePassword", conn)
+        dbUtil.sqlExecute(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WirelessUserNamePassword.sql")), conn)
 
         Dim wireless As New DataTable
         wireless.Columns.Add("DefaultMinute", GetType(Integer))
@@ -19,12 +20,6 @@ Friend Module Db
         clsUtilData.POSCurrentDate = Nothing
         Return conn
     End Function
-
-    Public Sub Exec(ByVal conn As MySqlConnection, ByVal sql As String)
-        Using command As New MySqlCommand(sql, conn)
-            command.ExecuteNonQuery()
-        End Using
-    End Sub
 
     ''' <summary>Adds an account and returns its WirelessID; expire Nothing is NULL.</summary>
     Public Function AddAccount(ByVal conn As MySqlConnection, ByVal userName As String, Optional ByVal expire As Object = Nothing, Optional ByVal minutes As Integer = 60, Optional ByVal note As String = "", Optional ByVal shop As Integer = SHOP, Optional ByVal used As Integer = 0, Optional ByVal priceGroup As Integer = 0) As Integer

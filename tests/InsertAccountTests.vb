@@ -11,10 +11,15 @@ Public Class InsertAccountTests
         Return ui.OnForm(CURRENT_TITLE, Sub(f) CurrentAccountTests.Current(f).xcmdInsertAccount.PerformClick())
     End Function
 
-    ''' <summary>Sets the file, loads it and clicks save.</summary>
-    Private Shared Sub LoadAndSave(ByVal f As Form, ByVal file As String)
+    ''' <summary>Sets the file and loads it.</summary>
+    Private Shared Sub LoadFile(ByVal f As Form, ByVal file As String)
         Insert(f).txtFilePath.Text = file
         Insert(f).xcmdLoadFile.PerformClick()
+    End Sub
+
+    ''' <summary>Sets the file, loads it and clicks save.</summary>
+    Private Shared Sub LoadAndSave(ByVal f As Form, ByVal file As String)
+        LoadFile(f, file)
         Insert(f).xcmdInsertAccount.PerformClick()
     End Sub
 
@@ -66,14 +71,10 @@ Public Class InsertAccountTests
             OpenInsert(ui) _
               .OnForm(INSERT_TITLE, Sub(f) Insert(f).xcmdLoadFile.PerformClick()) _
               .Answer("Invalid Data", "OK") _
-              .OnForm(INSERT_TITLE, Sub(f)
-                                  Insert(f).txtFilePath.Text = "/nonexistent/accounts.csv"
-                                  Insert(f).xcmdLoadFile.PerformClick()
-                              End Sub) _
+              .OnForm(INSERT_TITLE, Sub(f) LoadFile(f, "/nonexistent/accounts.csv")) _
               .Answer("Invalid Data", "OK") _
               .OnForm(INSERT_TITLE, Sub(f)
-                                  Insert(f).txtFilePath.Text = Csv("u,p")
-                                  Insert(f).xcmdLoadFile.PerformClick()
+                                  LoadFile(f, Csv("u,p"))
                                   review.Take(f)
                               End Sub) _
               .OnForm(CURRENT_TITLE, AddressOf CloseCurrent)
