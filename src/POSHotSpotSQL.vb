@@ -60,6 +60,6 @@ Class POSHotSpotSQL
         strSQL = "Delete From WirelessUserNamePassword " & _
                     "Where ProductLevelID = " & shopID & _
                             " AND WirelessID IN (" & groupOfWirelessID & ") "
-        dbUtil.sqlExecute(strSQL, objCnn)
+        Return dbUtil.sqlExecute(strSQL, objCnn)
     End Function
 End Class

@@ -9,5 +9,6 @@ Public Class POSInsertAccountModule
     Public Sub InsertHotSpotAccountFromCSV()
         Dim frmCurrentAccount As New frmCurrentAccount(clsVariable)
         frmCurrentAccount.ShowDialog()
+        frmCurrentAccount.Dispose()
     End Sub
 End Class

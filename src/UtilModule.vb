@@ -76,7 +76,9 @@ Module UtilModule
             strTime = ""
         End If
 
-        arrData = Split(strCurDate, "/")
+        ' IsDate also takes dashes and dots, and the year first.
+        arrData = strCurDate.Split("/"c, "-"c, "."c)
+        If Len(arrData(0)) = 4 Then Array.Reverse(arrData)
         Dim year, month, day, hour, minute, second As Integer
         Dim returnDateExpireDateTime As Date
         If Len(arrData(2)) <= 2 Then

@@ -163,6 +163,8 @@ Friend Class frmCurrentAccount
             Call DisplayCurrentInternetAccountInListview()
         End If
 
+        fInsertAccount.Dispose()
+
     End Sub
 
     Private Sub xcmdDeleteAccount_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles xcmdDeleteAccount.Click

@@ -288,8 +288,6 @@ Friend Class frmInsertHotSpotAccount
                             Else
                                 expireDateSQL = "NULL"
                             End If
-
-                            expireDateSQL = "NULL"
                         Else
                             expireDateSQL = pRoMiSeUtil.pRoMiSeUtil.FormatDateTimeForMySQL(arrayHotSpotAccountData.ExpireDate)
                         End If

@@ -10,7 +10,10 @@ Public Class CsvTests
         Dim rows = Load("a,""p,1"",10,01/02/27,""note, with comma""",
                         "b,p2",
                         "c,p3,,31/12/2099 23:59:30",
-                        "d,p4,5,32/13/2026")
+                        "d,p4,5,32/13/2026",
+                        "e,p5,5,31-12-2026 10:00",
+                        "f,p6,5,31.12.26",
+                        "g,p7,5,2026-12-31")
         Assert.Equal({"a", "p,1", "note, with comma"}, {rows(0).UserName, rows(0).NetPassword, rows(0).AccountInfo})
         Assert.Equal(#2/1/2027#, rows(0).ExpireDate)
         Assert.Equal({"b", "p2", ""}, {rows(1).UserName, rows(1).NetPassword, rows(1).AccountInfo})
@@ -18,6 +21,7 @@ Public Class CsvTests
         Assert.Equal(45, rows(2).NoMinute)
         Assert.Equal(#12/31/2099 11:59:30 PM#, rows(2).ExpireDate)
         Assert.Equal(Date.MinValue, rows(3).ExpireDate)
+        Assert.Equal({#12/31/2026 10:00:00 AM#, #12/31/2026#, #12/31/2026#}, rows.Skip(4).Select(Function(r) r.ExpireDate))
         Assert.True(rows.All(Function(r) r.CanInsertIntoDB))
     End Sub
 

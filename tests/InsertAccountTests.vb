@@ -90,7 +90,7 @@ Public Class InsertAccountTests
     Public Sub SavesTheLoadedAccountsAndReloadsTheList()
         Using conn = Fresh()
             AddAccount(conn, "old")
-            clsUtilData.POSCurrentDate = #3/4/2026#
+            clsUtilData.POSCurrentDate = #3/4/2099#
             Dim serverNow As Date = POSDBSQLFront.POSUtilSQL.GetServerCurrentDateTime(New CDBUtil, conn)
             Dim shown As String() = Nothing
             Dim ui As New Ui
@@ -102,14 +102,14 @@ Public Class InsertAccountTests
                                    CloseCurrent(f)
                                End Sub)
             ui.Run(CurrentAccountTests.Start(conn))
-            Assert.Equal({"1.|old|pw-old|60||", "2.|n1|p1|30|31/12/2099 23:59|ห้อง 2", "3.|n2|p2|60||"}, shown)
+            Assert.Equal({"1.|old|pw-old|60||", "2.|n1|p1|30|31/12/2099 23:59|ห้อง 2", "3.|n2|p2|60|05/03/2099 00:00|"}, shown)
             Dim rows = Accounts(conn).Rows
             For Each i In {1, 2}
                 Assert.Equal({SHOP, 0, 0}, {CInt(rows(i)("ProductLevelID")), CInt(rows(i)("PriceGroupID")), CInt(rows(i)("Used"))})
-                Assert.Equal(#3/4/2026#, rows(i)("GenerateDate"))
+                Assert.Equal(#3/4/2099#, rows(i)("GenerateDate"))
                 Assert.InRange(CDate(rows(i)("GenerateDateTime")), serverNow.AddSeconds(-1), serverNow.AddMinutes(1))
             Next
-            Assert.True(IsDBNull(rows(2)("ExpireDateTime")))
+            Assert.Equal(#3/5/2099#, rows(2)("ExpireDateTime"))
         End Using
     End Sub
 
@@ -139,8 +139,9 @@ Public Class InsertAccountTests
     End Function
 
     <Fact>
-    Public Sub SavesAcrossTheBatchOf3000()
+    Public Sub SavesAcrossTheBatchOf3000_WithNoExpiryWhenOneDayIsOff()
         Using conn = Fresh()
+            clsUtilData.POSHotSpotWirelessProperty("DefaultExpireInOneDay") = 0
             Dim ui As New Ui
             OpenInsert(ui) _
               .OnForm(INSERT_TITLE, Sub(f) LoadAndSave(f, ManyRows("last"))) _
@@ -151,6 +152,7 @@ Public Class InsertAccountTests
             Assert.Equal(3001, rows.Count)
             Assert.Equal("last", rows(3000)("UserName"))
             Assert.Equal(Today, rows(3000)("GenerateDate"))
+            Assert.True(IsDBNull(rows(3000)("ExpireDateTime")))
         End Using
     End Sub
 
