@@ -130,8 +130,8 @@ Friend Class frmInsertHotSpotAccount
 
     Private Sub xcmdLoadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xcmdLoadFile.Click
         Dim hasInvalidData As Boolean
-        Dim arrayHotSpotAccountData As HotSpotAccount_Data
-        Dim dbErrorText As String = ""
+        Dim accountData As HotSpotAccount_Data
+        Dim loadErrorText As String = ""
 
         hasInvalidData = False
 
@@ -142,8 +142,8 @@ Friend Class frmInsertHotSpotAccount
 
         pbrImportData.Visible = True
 
-        If Not HotSpotAccount_Data.LoadHotSpotDataFromTextFile(txtFilePath.Text, _defaultMinute, arrayHotSpotAccount, dbErrorText) Then
-            MessageBox.Show(dbErrorText, "Invalid Data", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Not HotSpotAccount_Data.LoadHotSpotDataFromTextFile(txtFilePath.Text, _defaultMinute, arrayHotSpotAccount, loadErrorText) Then
+            MessageBox.Show(loadErrorText, "Invalid Data", MessageBoxButtons.OK, MessageBoxIcon.Error)
             pbrImportData.Visible = False
             Exit Sub
         End If
@@ -154,9 +154,9 @@ Friend Class frmInsertHotSpotAccount
 
         lvwDisplayAccount.Items.Clear()
 
-        For Each arrayHotSpotAccountData In arrayHotSpotAccount
-            Call InsertDataIntoListview(arrayHotSpotAccountData.UserName, arrayHotSpotAccountData.NetPassword, arrayHotSpotAccountData.NoMinute, arrayHotSpotAccountData.ExpireDate, arrayHotSpotAccountData.AccountInfo, arrayHotSpotAccountData.ErrorText, arrayHotSpotAccountData.CanInsertIntoDB)
-            If arrayHotSpotAccountData.CanInsertIntoDB = False Then
+        For Each accountData In arrayHotSpotAccount
+            Call InsertDataIntoListview(accountData.UserName, accountData.NetPassword, accountData.NoMinute, accountData.ExpireDate, accountData.AccountInfo, accountData.ErrorText, accountData.CanInsertIntoDB)
+            If accountData.CanInsertIntoDB = False Then
                 hasInvalidData = True
             End If
 
@@ -178,7 +178,7 @@ Friend Class frmInsertHotSpotAccount
         ' an existing account, and the function then returns False.
         Dim hasInvalidData As Boolean = True
         Dim tblCurrentAccount As DataTable
-        Dim arrayHotSpotAccountData As HotSpotAccount_Data
+        Dim accountData As HotSpotAccount_Data
         Dim i As Integer
         Dim aryDr() As DataRow
 
@@ -186,20 +186,20 @@ Friend Class frmInsertHotSpotAccount
         tblCurrentAccount = POSHotSpotSQL.GetCurrentInternetAccount(clsVariable.POSDBUtil, clsVariable.POSConn, FrontUtil.clsUtilData.POSShopID, 0, pRoMiSeUtil.pRoMiSeUtil.FormatDateTimeForMySQL(POSDBSQLFront.POSUtilSQL.GetServerCurrentDateTime(clsVariable.POSDBUtil, clsVariable.POSConn)))
         If tblCurrentAccount.Rows.Count > 0 Then
             For i = 0 To arrayHotSpotAccount.Count - 1
-                arrayHotSpotAccountData = arrayHotSpotAccount(i)
-                If arrayHotSpotAccountData.CanInsertIntoDB Then
+                accountData = arrayHotSpotAccount(i)
+                If accountData.CanInsertIntoDB Then
                     ' A row counts as a duplicate only when both user name and password match a
                     ' current account. Rows already marked invalid are not checked.
-                    aryDr = tblCurrentAccount.Select("UserName = '" & pRoMiSeUtil.pRoMiSeUtil.ReplaceSuitableStringForSQL(arrayHotSpotAccountData.UserName) & "' AND NetPassword = '" & pRoMiSeUtil.pRoMiSeUtil.ReplaceSuitableStringForSQL(arrayHotSpotAccountData.NetPassword) & "'")
+                    aryDr = tblCurrentAccount.Select("UserName = '" & pRoMiSeUtil.pRoMiSeUtil.ReplaceSuitableStringForSQL(accountData.UserName) & "' AND NetPassword = '" & pRoMiSeUtil.pRoMiSeUtil.ReplaceSuitableStringForSQL(accountData.NetPassword) & "'")
                     If aryDr.Length > 0 Then
-                        arrayHotSpotAccountData.CanInsertIntoDB = False
-                        arrayHotSpotAccountData.ErrorText = "User name and password already exist."
+                        accountData.CanInsertIntoDB = False
+                        accountData.ErrorText = "User name and password already exist."
 
                         hasInvalidData = False
 
                         ' Row i in the list view matches arrayHotSpotAccount(i) only because the
                         ' load clears the list and adds rows in list order.
-                        lvwDisplayAccount.Items(i).SubItems(POSITION_ERROR).Text = arrayHotSpotAccountData.ErrorText
+                        lvwDisplayAccount.Items(i).SubItems(POSITION_ERROR).Text = accountData.ErrorText
                         lvwDisplayAccount.Items(i).ForeColor = System.Drawing.Color.Red
                     End If
                 End If
@@ -219,8 +219,8 @@ Friend Class frmInsertHotSpotAccount
 
     Private Sub xcmdInsertAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xcmdInsertAccount.Click
         Dim errMsg As String
-        Dim arrayHotSpotAccountData As HotSpotAccount_Data
-        Dim sqlStr As String
+        Dim accountData As HotSpotAccount_Data
+        Dim serverDateTimeForSQL As String
         Dim i As Integer
         Dim sqlStrValue As System.Text.StringBuilder
         Dim expireDateSQL As String
@@ -244,8 +244,7 @@ Friend Class frmInsertHotSpotAccount
         End If
 
         currentDateForSQL = pRoMiSeUtil.pRoMiSeUtil.FormatDateForMySQL(FrontUtil.clsUtilData.POSCurrentDate)
-        ' sqlStr holds the server's current date and time and is passed with every row.
-        sqlStr = pRoMiSeUtil.pRoMiSeUtil.FormatDateTimeForMySQL(POSDBSQLFront.POSUtilSQL.GetServerCurrentDateTime(clsVariable.POSDBUtil, clsVariable.POSConn))
+        serverDateTimeForSQL = pRoMiSeUtil.pRoMiSeUtil.FormatDateTimeForMySQL(POSDBSQLFront.POSUtilSQL.GetServerCurrentDateTime(clsVariable.POSDBUtil, clsVariable.POSConn))
 
         If arrayHotSpotAccount.Count > 0 Then
             myTrans = clsVariable.POSConn.BeginTransaction
@@ -280,19 +279,19 @@ Friend Class frmInsertHotSpotAccount
                         Exit For
                     End If
 
-                    arrayHotSpotAccountData = arrayHotSpotAccount(i)
-                    If arrayHotSpotAccountData.CanInsertIntoDB Then
-                        If arrayHotSpotAccountData.ExpireDate = Nothing Then
+                    accountData = arrayHotSpotAccount(i)
+                    If accountData.CanInsertIntoDB Then
+                        If accountData.ExpireDate = Nothing Then
                             If FrontUtil.clsUtilData.POSHotSpotWirelessProperty.Item("DefaultExpireInOneDay") = 1 Then
                                 expireDateSQL = pRoMiSeUtil.pRoMiSeUtil.FormatDateForMySQL(FrontUtil.clsUtilData.POSCurrentDate.AddDays(1))
                             Else
                                 expireDateSQL = "NULL"
                             End If
                         Else
-                            expireDateSQL = pRoMiSeUtil.pRoMiSeUtil.FormatDateTimeForMySQL(arrayHotSpotAccountData.ExpireDate)
+                            expireDateSQL = pRoMiSeUtil.pRoMiSeUtil.FormatDateTimeForMySQL(accountData.ExpireDate)
                         End If
 
-                        sqlStrValue.Append(POSHotSpotSQL.StringForInsertWirelessAccount(FrontUtil.clsUtilData.POSShopID, 0, arrayHotSpotAccountData.UserName, arrayHotSpotAccountData.NetPassword, arrayHotSpotAccountData.NoMinute, expireDateSQL, currentDateForSQL, sqlStr, arrayHotSpotAccountData.AccountInfo) & ", ")
+                        sqlStrValue.Append(POSHotSpotSQL.StringForInsertWirelessAccount(FrontUtil.clsUtilData.POSShopID, 0, accountData.UserName, accountData.NetPassword, accountData.NoMinute, expireDateSQL, currentDateForSQL, serverDateTimeForSQL, accountData.AccountInfo) & ", ")
                         insertCount += 1
                     End If
                 Next
