@@ -14,7 +14,6 @@ Module UtilModule
             Dim objStreamReader As New StreamReader(objFileStream, System.Text.Encoding.Default)
 
             arrayData = New ArrayList
-            Dim isFirstRow As Boolean = True
             strData = ""
             Do While objStreamReader.Peek <> -1
                 strData = objStreamReader.ReadLine()
@@ -80,7 +79,6 @@ Module UtilModule
         arrData = strCurDate.Split("/"c, "-"c, "."c)
         If Len(arrData(0)) = 4 Then Array.Reverse(arrData)
         Dim year, month, day, hour, minute, second As Integer
-        Dim returnDateExpireDateTime As Date
         If Len(arrData(2)) <= 2 Then
             year = 2000 + CInt(arrData(2))
         ElseIf Len(arrData(2)) <= 4 Then
@@ -113,8 +111,6 @@ Module UtilModule
             End If
         End If
 
-        returnDateExpireDateTime = New Date(year, month, day, hour, minute, second)
-        Dim resultDateTime As Date = New Date(year, month, day, hour, minute, second)
-        Return resultDateTime
+        Return New Date(year, month, day, hour, minute, second)
     End Function
 End Module

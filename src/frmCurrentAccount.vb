@@ -117,7 +117,7 @@ Friend Class frmCurrentAccount
         End If
 
         ' A null expiry arrives as Nothing, which is DateTime.MinValue, so it shows as blank.
-        If expireDate = CDate(Nothing) Then
+        If expireDate = Nothing Then
             oItem.SubItems.Add("")
         Else
             oItem.SubItems.Add(Format(expireDate, "dd/MM/yyyy HH:mm"))

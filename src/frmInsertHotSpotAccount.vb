@@ -37,10 +37,7 @@ Friend Class frmInsertHotSpotAccount
         clsVariable = clsGlobalVariable
         Call SetControlPropertyInForm()
 
-        Dim frmSize As Size
-
-        frmSize = New Size(FORM_WIDTH, FORM_HEIGHT)
-        Me.Size = clsAdjustFormAndControl.AdjustForm.AdjustSizeByScreenResolution(frmSize)
+        Me.Size = clsAdjustFormAndControl.AdjustForm.AdjustSizeByScreenResolution(New Size(FORM_WIDTH, FORM_HEIGHT))
 
         clsAdjustFormAndControl.AdjustForm.AdjustControlByScreenResolution(Me)
         clsAdjustFormAndControl.AdjustForm.AdjustColumnInListviewByScreenResolution(lvwDisplayAccount)
@@ -218,7 +215,6 @@ Friend Class frmInsertHotSpotAccount
     End Function
 
     Private Sub xcmdInsertAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xcmdInsertAccount.Click
-        Dim errMsg As String
         Dim accountData As HotSpotAccount_Data
         Dim serverDateTimeForSQL As String
         Dim i As Integer
@@ -301,9 +297,7 @@ Friend Class frmInsertHotSpotAccount
             Catch myException As Exception
                 myTrans.Rollback()
 
-                errMsg = myException.ToString
-
-                MessageBox.Show(errMsg, "!! Error !!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(myException.ToString, "!! Error !!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Leaving here keeps the form open and RefreshAccountData False.
                 Exit Sub
             End Try
